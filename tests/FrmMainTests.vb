@@ -28,4 +28,34 @@ Public Class FrmMainTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub StartShowsNoticeThenLogoAtItsSize()
+        Dim form As New EmbeddedImageVB.frmMain
+        Dim noticeCaption As String = Nothing
+        Dim boxSize, imageSize As Size
+        Dim timer As New Timer With {.Interval = 300}
+        AddHandler timer.Tick,
+            Sub()
+                Dim notice = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot form)
+                If notice IsNot Nothing Then
+                    noticeCaption = notice.Text
+                    notice.Close()
+                ElseIf form.Visible Then
+                    Dim box = CType(form.Controls("PictureBox1"), PictureBox)
+                    boxSize = box.Size
+                    If box.Image IsNot Nothing Then imageSize = box.Image.Size
+                    timer.Stop()
+                    form.Close()
+                End If
+            End Sub
+        timer.Start()
+        Application.Run(form)
+
+        Using logo As New Bitmap(GetType(EmbeddedImageVB.frmMain).Assembly.GetManifestResourceStream("EmbeddedImageVB.logo.png"))
+            Assert.Equal("http://www.unpackme.example/", noticeCaption)
+            Assert.Equal(logo.Size, imageSize)
+            Assert.Equal(logo.Size, boxSize)
+        End Using
+    End Sub
+
 End Class
