@@ -30,26 +30,28 @@ Public Class FrmMainTests
 
     <Fact>
     Public Sub StartShowsNoticeThenLogoAtItsSize()
-        Dim form As New EmbeddedImageVB.frmMain
         Dim noticeCaption As String = Nothing
         Dim boxSize, imageSize As Size
         Dim timer As New Timer With {.Interval = 300}
         AddHandler timer.Tick,
             Sub()
-                Dim notice = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot form)
+                Dim forms = Application.OpenForms.Cast(Of Form)().ToList()
+                Dim notice = forms.FirstOrDefault(Function(f) TypeOf f IsNot EmbeddedImageVB.frmMain)
+                Dim main = forms.OfType(Of EmbeddedImageVB.frmMain)().FirstOrDefault()
                 If notice IsNot Nothing Then
                     noticeCaption = notice.Text
                     notice.Close()
-                ElseIf form.Visible Then
-                    Dim box = CType(form.Controls("PictureBox1"), PictureBox)
+                ElseIf main IsNot Nothing AndAlso main.Visible Then
+                    Dim box = CType(main.Controls("PictureBox1"), PictureBox)
                     boxSize = box.Size
                     If box.Image IsNot Nothing Then imageSize = box.Image.Size
                     timer.Stop()
-                    form.Close()
+                    main.Close()
                 End If
             End Sub
         timer.Start()
-        Application.Run(form)
+        ' Start as the program does: its entry point runs My.MyApplication.
+        GetType(EmbeddedImageVB.frmMain).Assembly.EntryPoint.Invoke(Nothing, {New String() {}})
 
         Using logo As New Bitmap(GetType(EmbeddedImageVB.frmMain).Assembly.GetManifestResourceStream("EmbeddedImageVB.logo.png"))
             Assert.Equal("http://www.unpackme.example/", noticeCaption)
