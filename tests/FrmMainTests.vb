@@ -14,6 +14,10 @@ Public Class FrmMainTests
         Public Function Stream(ByVal ResourceName As String) As System.IO.Stream
             Return GetEmbeddedResourceStream(ResourceName)
         End Function
+
+        Public Sub ShowNames()
+            ShowResourceNames()
+        End Sub
     End Class
 
     <Fact>
@@ -25,6 +29,20 @@ Public Class FrmMainTests
                 Assert.True(logo.Width > 0 AndAlso logo.Height > 0)
             End Using
             Assert.Null(form.Stream("embeddedimagevb.logo.png"))
+
+            Dim shown As Boolean
+            Dim timer As New Timer With {.Interval = 300}
+            AddHandler timer.Tick,
+                Sub()
+                    For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot form).ToList()
+                        shown = True
+                        box.Close()
+                    Next
+                End Sub
+            timer.Start()
+            form.ShowNames()
+            timer.Stop()
+            Assert.True(shown)
         End Using
     End Sub
 
