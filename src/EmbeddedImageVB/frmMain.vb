@@ -27,8 +27,7 @@ Public Class frmMain
         Dim bmpLogo As Bitmap
 
         ' If the resource is missing, the stream is Nothing and the Bitmap constructor throws
-        ' ArgumentNullException, which derives from ArgumentException and is caught here. In that
-        ' case bmpLogo stays Nothing.
+        ' ArgumentException, which is caught here. In that case bmpLogo stays Nothing.
         Try
             '
             ' Create new resource name with namespace
